@@ -139,6 +139,19 @@ Public Class Form1
 
         ' Default to throw distance
         Projector.lens_or_throw = _lens_or_throw.throw_distance
+        SetLensOrThrowBoxes()
+
+
+        Calculate()
+
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Form1_Load and the lensorthrow dialog call this after setting Projector.lens_or_throw.
+    ''' </summary>
+    Public Sub SetLensOrThrowBoxes()
         ' The derived field of the lens/throw pair is read-only and greyed.
         Select Case Projector.lens_or_throw
             Case _lens_or_throw.lens
@@ -154,13 +167,7 @@ Public Class Form1
                 tb_LensRatio.BackColor = Color.FromKnownColor(KnownColor.Control)
 
         End Select
-
-
-        Calculate()
-
-
     End Sub
-
 
     ''' <summary>
     ''' Centre-to-centre spacing that puts the outer image edges on the screen edges: (10 - 5.27) /
@@ -786,14 +793,14 @@ Public Class Form1
         Try
             d = Decimal.Parse(tb_ScreenWidth.Text)
         Catch ex As Exception
-            tb_ScreenWidth.Text = Screen.Width
+            tb_ScreenWidth.Text = Screen.Width_ToString
         End Try
 
         tb_ScreenWidth.BackColor = LostFocusColor
 
         ' Widths below 1 or above 1000 revert to the previous value.
-        If tb_ScreenWidth.Text < 1 Then tb_ScreenWidth.Text = Screen.Width
-        If tb_ScreenWidth.Text > 1000 Then tb_ScreenWidth.Text = Screen.Width
+        If tb_ScreenWidth.Text < 1 Then tb_ScreenWidth.Text = Screen.Width_ToString
+        If tb_ScreenWidth.Text > 1000 Then tb_ScreenWidth.Text = Screen.Width_ToString
 
         ' Skipped while a calculation is already running.
         If state_Calculate = False Then
@@ -829,13 +836,13 @@ Public Class Form1
         Try
             d = Decimal.Parse(tb_ScreenHeight.Text)
         Catch ex As Exception
-            tb_ScreenHeight.Text = Screen.Height
+            tb_ScreenHeight.Text = Screen.Height_ToString
         End Try
 
         tb_ScreenHeight.BackColor = LostFocusColor
 
-        If tb_ScreenHeight.Text < 1 Then tb_ScreenHeight.Text = Screen.Height
-        If tb_ScreenHeight.Text > 1000 Then tb_ScreenHeight.Text = Screen.Height
+        If tb_ScreenHeight.Text < 1 Then tb_ScreenHeight.Text = Screen.Height_ToString
+        If tb_ScreenHeight.Text > 1000 Then tb_ScreenHeight.Text = Screen.Height_ToString
 
         If state_Calculate = False Then
             Calculate()
@@ -877,15 +884,15 @@ Public Class Form1
         Try
             d = Decimal.Parse(tb_Throw.Text)
         Catch ex As Exception
-            tb_Throw.Text = Projector.ThrowDistance
+            tb_Throw.Text = Projector.ThrowDistance_ToString
         End Try
         ' Throw changes only the lens ratio, not the count or overlap, so SetLens is enough here.
         ' Values outside 1 through 1000 revert.
         If Projector.lens_or_throw = _lens_or_throw.throw_distance Then
             tb_Throw.BackColor = LostFocusColor
 
-            If tb_Throw.Text < 1 Then tb_Throw.Text = Projector.ThrowDistance
-            If tb_Throw.Text > 1000 Then tb_Throw.Text = Projector.ThrowDistance
+            If tb_Throw.Text < 1 Then tb_Throw.Text = Projector.ThrowDistance_ToString
+            If tb_Throw.Text > 1000 Then tb_Throw.Text = Projector.ThrowDistance_ToString
             SetLens()
         End If
 
@@ -1609,7 +1616,7 @@ Public Class Form1
         ' Horizontal bar
         e.Graphics.DrawLine(Pens.Black, MarginLeft, YPos, MarginLeft + MarginWidth, YPos)
 
-        If My.Settings.Licensed = True Then
+        If My.Settings.Licensed = False Then
             projection_Unlicensed = "BlendCalc © 2009 Alex Morgan. Unlicensed version. Not for commercial use."
 
         Else
