@@ -34,7 +34,7 @@ Partial Class Help
         Me.tb_Instructions.ReadOnly = True
         Me.tb_Instructions.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.tb_Instructions.Size = New System.Drawing.Size(460, 300)
-        Me.tb_Instructions.TabIndex = 0
+        Me.tb_Instructions.TabIndex = 1
         Me.tb_Instructions.Text = "Screen: type the width and height, then press Enter or leave the box. Lengths are in metres or feet, as chosen beside them; " & _
             "feet and inches such as 32' 6"" switch that side to feet. Sizes below 1 or above 1000 are refused." & vbCrLf & vbCrLf & _
             "Projection: choose the projector's native resolution, and type its lumens and either the throw distance or the lens ratio; " & _
@@ -53,7 +53,7 @@ Partial Class Help
         Me.btn_ok.Location = New System.Drawing.Point(397, 322)
         Me.btn_ok.Name = "btn_ok"
         Me.btn_ok.Size = New System.Drawing.Size(75, 23)
-        Me.btn_ok.TabIndex = 1
+        Me.btn_ok.TabIndex = 0
         Me.btn_ok.Text = "OK"
         Me.btn_ok.UseVisualStyleBackColor = True
         '
