@@ -1,11 +1,5 @@
 Public Class DialogTests
 
-    ''' <summary>Opens Options > Set Overlap and runs the action on it.</summary>
-    Private Sub SetOverlap(ByVal f As BlendCalc.Form1, ByVal action As Action(Of BlendCalc.Overlaps))
-        WhenModal(Sub(d) action(DirectCast(d, BlendCalc.Overlaps)))
-        f.SetOverlapsToolStripMenuItem.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub SetOverlapStoresTheMinimum()
         Run(Sub(f)
@@ -65,12 +59,16 @@ Public Class DialogTests
             End Sub)
     End Sub
 
-    ''' <summary>Picks a file in Options > Load background image....</summary>
-    Private Sub LoadBackground(ByVal f As BlendCalc.Form1, ByVal path As String)
+    ''' <summary>
+    ''' Picks a file in Options > Load background image...; answer, when given, gets the message
+    ''' that the program then shows.
+    ''' </summary>
+    Private Sub LoadBackground(ByVal f As BlendCalc.Form1, ByVal path As String, Optional ByVal answer As Action(Of String) = Nothing)
         WhenModal(Sub(d)
-                         d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                         DirectCast(d.AcceptButton, Button).PerformClick()
-                     End Sub)
+                      d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                      If answer IsNot Nothing Then WhenMessage(answer)
+                      DirectCast(d.AcceptButton, Button).PerformClick()
+                  End Sub)
         f.LoadBackgroundToolStripMenuItem.PerformClick()
     End Sub
 
@@ -92,12 +90,7 @@ Public Class DialogTests
                 f.ClearBackgroundImageToolStripMenuItem.PerformClick()
                 Assert.False(f.PictureBox1.Visible)
                 Dim message As String = Nothing
-                WhenModal(Sub(d)
-                                 d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = notImage
-                                 WhenMessage(Sub(text) message = text)
-                                 DirectCast(d.AcceptButton, Button).PerformClick()
-                             End Sub)
-                f.LoadBackgroundToolStripMenuItem.PerformClick()
+                LoadBackground(f, notImage, Sub(text) message = text)
                 Assert.Equal("Could not open file.", message)
                 Assert.False(f.PictureBox1.Visible)
             End Sub)

@@ -1,20 +1,13 @@
 Public Class ProjectionTests
 
-    ''' <summary>Opens Set Overlap and makes the minimum a pixel count.</summary>
-    Private Sub SetMinimumPixels(ByVal f As BlendCalc.Form1, ByVal pixels As String)
-        WhenModal(Sub(d)
-                         Dim o = DirectCast(d, BlendCalc.Overlaps)
-                         o.rb_min_px.PerformClick()
-                         o.tb_min_overlap.Text = pixels
-                         o.btn_ok.PerformClick()
-                     End Sub)
-        f.SetOverlapsToolStripMenuItem.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub ResolutionKeepsPixelOverlaps()
         Run(Sub(f)
-                SetMinimumPixels(f, "250")
+                SetOverlap(f, Sub(o)
+                                  o.rb_min_px.PerformClick()
+                                  o.tb_min_overlap.Text = "250"
+                                  o.btn_ok.PerformClick()
+                              End Sub)
                 Assert.Equal("250", f.tb_OverlapPixels.Text)
                 f.cb_NativeResolution.SelectedIndex = 15
                 Assert.Equal("250", f.tb_OverlapPixels.Text)

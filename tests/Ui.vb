@@ -69,6 +69,12 @@ Friend Module Ui
         poll.Start()
     End Sub
 
+    ''' <summary>Opens Options > Set Overlap and runs the action on it.</summary>
+    Sub SetOverlap(ByVal f As BlendCalc.Form1, ByVal action As Action(Of BlendCalc.Overlaps))
+        WhenModal(Sub(d) action(DirectCast(d, BlendCalc.Overlaps)))
+        f.SetOverlapsToolStripMenuItem.PerformClick()
+    End Sub
+
     ''' <summary>
     ''' Queues the reading and closing of the next message box. Mono's message box keeps its text
     ''' in the field msgbox_text.
