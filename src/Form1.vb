@@ -731,13 +731,19 @@ Public Class Form1
 
         tb_Lumens.BackColor = LostFocusColor
 
-        ' Recalculate without losing a projector count picked on the slider.
+        Recalculate()
+
+    End Sub
+
+    ''' <summary>
+    ''' Recalculate without losing a projector count picked on the slider.
+    ''' </summary>
+    Public Sub Recalculate()
         If Projector.Count = Projector.ExactCount Then
             Calculate()
         Else
             Calculate2(Projector.Count)
         End If
-
     End Sub
     Private Sub tb_LensRatio_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_LensRatio.GotFocus
         If Projector.lens_or_throw = _lens_or_throw.lens Then

@@ -26,10 +26,6 @@ Public Class lensorthrow
         Form1.SetLensOrThrowBoxes()
 
         Me.Close()
-        If Form1.Projector.Count = Form1.Projector.ExactCount Then
-            Form1.Calculate()
-        Else
-            Form1.Calculate2(Form1.Projector.Count)
-        End If
+        Form1.Recalculate()
     End Sub
 End Class
