@@ -98,7 +98,7 @@ Public Class Form1
             .Items.Add(New ResolutionType(1280, 1024, "1280 x 1024 (5:4)"))
             .Items.Add(New ResolutionType(2560, 2048, "2560 x 2048 (5:4)"))
             .Items.Add(New ResolutionType(1280, 720, "1280 x 720 (16:9)"))
-            .Items.Add(New ResolutionType(1365, 768, "1366 x 768 (16:9)"))
+            .Items.Add(New ResolutionType(1366, 768, "1366 x 768 (16:9)"))
             .Items.Add(New ResolutionType(1600, 900, "1600 x 900 (16:9)"))
             .Items.Add(New ResolutionType(1920, 1080, "1920 x 1080 (16:9)"))
             .Items.Add(New ResolutionType(2048, 1152, "2048 x 1152 (16:9)"))
@@ -475,7 +475,9 @@ Public Class Form1
             ' Any load failure, including a file that is not an image, ends up in the message box.
             Try
                 b = New Bitmap(OpenFileDialog1.FileName)
+                Dim previous As Image = PictureBox1.Image
                 PictureBox1.Image = b
+                If previous IsNot Nothing Then previous.Dispose()
                 PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
                 PictureBox1.Visible = True
             Catch ex As Exception
@@ -1225,6 +1227,12 @@ Public Class Form1
 
         gr.DrawRectangle(framePen, New Rectangle(ScreenMarginX, ProjectorMarginY, ScreenWidthRenderPixel, ScreenHeightRenderPixel))
 
+        blackBrush.Dispose()
+        blueBrush.Dispose()
+        linePen.Dispose()
+        framePen.Dispose()
+        gr.Dispose()
+
     End Sub
 
     ''' <summary>
@@ -1272,6 +1280,8 @@ Public Class Form1
 
         Pen.Dispose()
         pen2.Dispose()
+        strbkBrush.Dispose()
+        format.Dispose()
 
     End Sub
     Private Sub DrawHDimensionLine(ByRef gr As Graphics, ByVal str As String, ByVal x1 As Integer, ByVal y1 As Integer, ByVal len As Integer)
@@ -1316,6 +1326,8 @@ Public Class Form1
 
         Pen.Dispose()
         pen2.Dispose()
+        strbkBrush.Dispose()
+        format.Dispose()
     End Sub
     ''' <summary>
     ''' x1 is the centre; a 10 x 10 lens sits on top of a 30 x 30 body, 40 px tall from y1.
@@ -1370,6 +1382,8 @@ Public Class Form1
 
         Pen.Dispose()
         pen2.Dispose()
+        strbkBrush.Dispose()
+        format.Dispose()
     End Sub
     Private Sub PrintHDimensionLine(ByRef gr As Graphics, ByVal str As String, ByVal x1 As Integer, ByVal y1 As Integer, ByVal len As Integer)
 
@@ -1414,6 +1428,8 @@ Public Class Form1
 
         Pen.Dispose()
         pen2.Dispose()
+        strbkBrush.Dispose()
+        format.Dispose()
     End Sub
 
 
@@ -1716,7 +1732,7 @@ Public Class Form1
             ProjectorSeparationRenderPixel = RenderScale * Projector.Separation
 
 
-            ScreenMarginX = MarginSides + (PanelWidth - 2 * MarginSides - ScreenWidthRenderPixel) / 2
+            ScreenMarginX = MarginLeft + (PanelWidth - ScreenWidthRenderPixel) / 2
             ProjectorMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
             ProjectorMarginX = ScreenMarginX
             ScreenMarginY = MarginTopBottom
@@ -1841,6 +1857,15 @@ Public Class Form1
         e.Graphics.DrawRectangle(FramePen, New Rectangle(ScreenMarginX, ProjectorMarginY, _
                                                    ScreenWidthRenderPixel, _
                                                    ScreenHeightRenderPixel))
+
+        BlackFont.Dispose()
+        TitleFont.Dispose()
+        SmallFont.Dispose()
+        strbkBrush.Dispose()
+        sbBrush.Dispose()
+        linePen.Dispose()
+        FramePen.Dispose()
+        DimensionPen.Dispose()
 
     End Sub
 

@@ -19,11 +19,17 @@ Public Class ScreenTests
                     Enter(f.tb_ScreenHeight, entry)
                     Assert.Equal("3.00", f.tb_ScreenHeight.Text)
                 Next
-                ' In feet the box reverts to the previous value in feet.
+                ' In feet each box reverts to its previous value in feet.
                 f.rb_Screen_feet.PerformClick()
                 Enter(f.tb_ScreenWidth, "abc")
                 Assert.Equal("32.81", f.tb_ScreenWidth.Text)
+                Enter(f.tb_ScreenHeight, "1001")
+                Assert.Equal("9.84", f.tb_ScreenHeight.Text)
                 Assert.Equal("2", f.tb_ProjectorCount.Text)
+                f.rb_Projector_feet.PerformClick()
+                Enter(f.tb_Throw, "abc")
+                Assert.Equal("26.25", f.tb_Throw.Text)
+                Assert.Equal("1.52", f.tb_LensRatio.Text)
             End Sub)
     End Sub
 
