@@ -1448,7 +1448,7 @@ Public Class Form1
         ' http://www.startvbdotnet.com/ebooks/printing.aspx
 
 
-        Dim ds, _
+        Dim Swap, _
             MarginHeight, _
             MarginWidth, _
             MarginLeft, _
@@ -1456,14 +1456,14 @@ Public Class Form1
             YPos, _
             XPos As Integer
 
-        Dim projection_HV, _
-            projection_HV_ProjectorCount, _
-            projection_SALO, _
-            projection_Lumens_Overlap_Overshoot_Lumens, _
+        Dim ScreenText, _
+            ThrowText, _
+            RightColumnText, _
+            OverlapText, _
             projection_Unlicensed As String
 
-        Dim sC As SizeF
-        Dim strX As Single
+        Dim FooterSize As SizeF
+        Dim FooterX As Single
 
         Dim r As RectangleF
         Dim strbkBrush, sbBrush As SolidBrush
@@ -1499,10 +1499,10 @@ Public Class Form1
         TitleFont = New Font("Tahoma", 16)
         SmallFont = New Font("Tahoma", 8)
 
-        projection_HV = ""
-        projection_HV_ProjectorCount = ""
-        projection_SALO = ""
-        projection_Lumens_Overlap_Overshoot_Lumens = ""
+        ScreenText = ""
+        ThrowText = ""
+        RightColumnText = ""
+        OverlapText = ""
         projection_Unlicensed = ""
 
 
@@ -1529,9 +1529,9 @@ Public Class Form1
 
 
         If PrintDocument1.DefaultPageSettings.Landscape = True Then
-            ds = MarginHeight
+            Swap = MarginHeight
             MarginHeight = MarginWidth
-            MarginWidth = ds
+            MarginWidth = Swap
 
         End If
 
@@ -1557,14 +1557,14 @@ Public Class Form1
         Select Case Screen.Units
 
             Case Units.feet
-                projection_HV = "Screen (ft): " & Screen.Width_ToString & " x " & Screen.Height_ToString
+                ScreenText = "Screen (ft): " & Screen.Width_ToString & " x " & Screen.Height_ToString
 
             Case Units.metres
-                projection_HV = "Screen (m): " & Screen.Width_ToString & " x " & Screen.Height_ToString
+                ScreenText = "Screen (m): " & Screen.Width_ToString & " x " & Screen.Height_ToString
 
         End Select
 
-        e.Graphics.DrawString(projection_HV, BlackFont, Brushes.Black, MarginLeft, YPos)
+        e.Graphics.DrawString(ScreenText, BlackFont, Brushes.Black, MarginLeft, YPos)
         e.Graphics.DrawString("Aspect ratio: " & Format(Screen.AspectRatio, "0.00") & ":1", BlackFont, Brushes.Black, XPos, YPos)
 
         YPos = YPos + BlackFont.Height
@@ -1575,20 +1575,20 @@ Public Class Form1
 
             Case Units.feet
 
-                projection_HV_ProjectorCount = "Throw (ft): " & Projector.ThrowDistance_ToString
-                projection_SALO = "Projector spacing (ft): " & Projector.Separation_ToString
+                ThrowText = "Throw (ft): " & Projector.ThrowDistance_ToString
+                RightColumnText = "Projector spacing (ft): " & Projector.Separation_ToString
 
             Case Units.metres
-                projection_HV_ProjectorCount = "Throw (m): " & Projector.ThrowDistance_ToString
-                projection_SALO = "Projector spacing (m): " & Projector.Separation_ToString
+                ThrowText = "Throw (m): " & Projector.ThrowDistance_ToString
+                RightColumnText = "Projector spacing (m): " & Projector.Separation_ToString
 
 
         End Select
 
 
-        e.Graphics.DrawString(projection_HV_ProjectorCount, BlackFont, Brushes.Black, MarginLeft, YPos)
+        e.Graphics.DrawString(ThrowText, BlackFont, Brushes.Black, MarginLeft, YPos)
 
-        e.Graphics.DrawString(projection_SALO, BlackFont, Brushes.Black, XPos, YPos)
+        e.Graphics.DrawString(RightColumnText, BlackFont, Brushes.Black, XPos, YPos)
 
         YPos = YPos + BlackFont.Height
 
@@ -1608,8 +1608,8 @@ Public Class Form1
         YPos = YPos + BlackFont.Height
 
 
-        projection_Lumens_Overlap_Overshoot_Lumens = "Overlap: " & (Screen.Overlap * Projector.HorizontalResolution) & " pixels (" & (Screen.Overlap * 100) & "%)"
-        e.Graphics.DrawString(projection_Lumens_Overlap_Overshoot_Lumens, BlackFont, Brushes.Black, MarginLeft, YPos)
+        OverlapText = "Overlap: " & (Screen.Overlap * Projector.HorizontalResolution) & " pixels (" & (Screen.Overlap * 100) & "%)"
+        e.Graphics.DrawString(OverlapText, BlackFont, Brushes.Black, MarginLeft, YPos)
 
         YPos = YPos + BlackFont.Height
 
@@ -1617,8 +1617,8 @@ Public Class Form1
         e.Graphics.DrawString("Lumens: " & CType(Projector.Lumens, String), BlackFont, Brushes.Black, MarginLeft, YPos)
 
 
-        projection_SALO = "Luminance: " & luminance.tb_Luminance.Text & " cd/m2 (" & luminance.tb_Luminance_fl.Text & " fl)"
-        e.Graphics.DrawString(projection_SALO, BlackFont, Brushes.Black, XPos, YPos)
+        RightColumnText = "Luminance: " & luminance.tb_Luminance.Text & " cd/m2 (" & luminance.tb_Luminance_fl.Text & " fl)"
+        e.Graphics.DrawString(RightColumnText, BlackFont, Brushes.Black, XPos, YPos)
 
         YPos = YPos + BlackFont.Height
 
@@ -1647,11 +1647,11 @@ Public Class Form1
 
         ' Centre text at bottom of page
 
-        sC = e.Graphics.MeasureString(projection_Unlicensed, SmallFont)
+        FooterSize = e.Graphics.MeasureString(projection_Unlicensed, SmallFont)
         ' Footer centred within the margins, on the last text line above the bottom margin.
-        strX = MarginLeft + (MarginWidth / 2) - (sC.Width / 2)
+        FooterX = MarginLeft + (MarginWidth / 2) - (FooterSize.Width / 2)
 
-        e.Graphics.DrawString(projection_Unlicensed, SmallFont, Brushes.Black, strX, MarginHeight + MarginTop - SmallFont.Height)
+        e.Graphics.DrawString(projection_Unlicensed, SmallFont, Brushes.Black, FooterX, MarginHeight + MarginTop - SmallFont.Height)
 
 
         'Set pens and brushes
