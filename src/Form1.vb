@@ -1107,9 +1107,8 @@ Public Class Form1
         Dim RenderScale As Double = (PanelWidth - 2 * MarginSides) / Screen.Width
 
         Dim ScreenMarginX As Integer = MarginSides
-        Dim ScreenMarginY As Integer = MarginTopBottom
         Dim ProjectorMarginY As Integer = MarginTopBottom
-        Dim ProjectorMarginX As Integer = MarginSides
+        Dim ScreenMarginY As Integer = MarginTopBottom
 
         Dim ScreenWidthRenderPixel As Integer = RenderScale * Screen.Width
         Dim ScreenHeightRenderPixel As Integer = RenderScale * Screen.Height
@@ -1122,7 +1121,7 @@ Public Class Form1
         If Projector.Height > Screen.Height Then
             ' A taller image is centred on the screen, so the screen frame moves down by half the
             ' difference.
-            ProjectorMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
+            ScreenMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
         End If
 
         'scale all by pixels if projector height greater than projector + lens pane
@@ -1138,13 +1137,12 @@ Public Class Form1
 
 
             ScreenMarginX = MarginSides + (PanelWidth - 2 * MarginSides - ScreenWidthRenderPixel) / 2
-            ProjectorMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
-            ProjectorMarginX = ScreenMarginX
-            ScreenMarginY = MarginTopBottom
+            ScreenMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
+            ProjectorMarginY = MarginTopBottom
         End If
 
         ' The background picture is fitted over the screen frame.
-        PictureBox1.Location = New Point(ScreenMarginX, ProjectorMarginY)
+        PictureBox1.Location = New Point(ScreenMarginX, ScreenMarginY)
         PictureBox1.Width = ScreenWidthRenderPixel
         PictureBox1.Height = ScreenHeightRenderPixel
 
@@ -1163,13 +1161,13 @@ Public Class Form1
 
             DrawProjector(gr, Pj_CenterX, ProjectorBaseY)
 
-            gr.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ScreenMarginY, _
+            gr.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ProjectorMarginY, _
                                                    ProjectorWidthRenderPixel, _
                                                     ProjectorHeightRenderPixel))
 
-            gr.DrawLine(linePen, Pj_LeftX, ScreenMarginY + ProjectorHeightRenderPixel, _
+            gr.DrawLine(linePen, Pj_LeftX, ProjectorMarginY + ProjectorHeightRenderPixel, _
                              Pj_CenterX, ProjectorBaseY)
-            gr.DrawLine(linePen, Pj_LeftX + ProjectorWidthRenderPixel, ScreenMarginY + ProjectorHeightRenderPixel, _
+            gr.DrawLine(linePen, Pj_LeftX + ProjectorWidthRenderPixel, ProjectorMarginY + ProjectorHeightRenderPixel, _
                              Pj_CenterX, ProjectorBaseY)
 
         Else
@@ -1181,13 +1179,13 @@ Public Class Form1
                 Pj_LeftX = Pj_x1 - (ProjectorWidthRenderPixel / 2)
                 Pj_RightX = Pj_x1 + (ProjectorWidthRenderPixel / 2)
 
-                gr.DrawLine(linePen, Pj_LeftX, ProjectorHeightRenderPixel + ScreenMarginY, _
+                gr.DrawLine(linePen, Pj_LeftX, ProjectorHeightRenderPixel + ProjectorMarginY, _
                                  Pj_x1, ProjectorBaseY)
-                gr.DrawLine(linePen, Pj_RightX, ProjectorHeightRenderPixel + ScreenMarginY, _
+                gr.DrawLine(linePen, Pj_RightX, ProjectorHeightRenderPixel + ProjectorMarginY, _
                                  Pj_x1, ProjectorBaseY)
 
 
-                gr.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ScreenMarginY, _
+                gr.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ProjectorMarginY, _
                                                           ProjectorWidthRenderPixel, _
                                                           ProjectorHeightRenderPixel))
 
@@ -1209,10 +1207,10 @@ Public Class Form1
 
         Select Case Screen.Units
             Case Units.metres
-                DrawVDimensionLine(gr, Format(Screen.Height, "0.00") & "m", ProjectorMarginX - 16, ProjectorMarginY, ScreenHeightRenderPixel)
+                DrawVDimensionLine(gr, Format(Screen.Height, "0.00") & "m", ScreenMarginX - 16, ScreenMarginY, ScreenHeightRenderPixel)
                 DrawHDimensionLine(gr, Format(Screen.Width, "0.00") & "m", ScreenMarginX, MarginTopBottom / 2, ScreenWidthRenderPixel)
             Case Units.feet
-                DrawVDimensionLine(gr, ImperialToString(Screen.Height), ProjectorMarginX - 16, ProjectorMarginY, ScreenHeightRenderPixel)
+                DrawVDimensionLine(gr, ImperialToString(Screen.Height), ScreenMarginX - 16, ScreenMarginY, ScreenHeightRenderPixel)
                 DrawHDimensionLine(gr, ImperialToString(Screen.Width), ScreenMarginX, MarginTopBottom / 2, ScreenWidthRenderPixel)
         End Select
 
@@ -1220,12 +1218,12 @@ Public Class Form1
             Case Units.metres
                 ' The throw dimension runs from the screen bottom down to 10 px below the
                 ' projector base.
-                DrawVDimensionLine(gr, Format(Projector.ThrowDistance, "0.00") & "m", ScreenWidthRenderPixel + ScreenMarginX + MarginSides / 2, ProjectorMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ProjectorMarginY + 10)
+                DrawVDimensionLine(gr, Format(Projector.ThrowDistance, "0.00") & "m", ScreenWidthRenderPixel + ScreenMarginX + MarginSides / 2, ScreenMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 10)
             Case Units.feet
-                DrawVDimensionLine(gr, ImperialToString(Projector.ThrowDistance), ScreenWidthRenderPixel + ScreenMarginX + MarginSides / 2, ProjectorMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ProjectorMarginY + 10)
+                DrawVDimensionLine(gr, ImperialToString(Projector.ThrowDistance), ScreenWidthRenderPixel + ScreenMarginX + MarginSides / 2, ScreenMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 10)
         End Select
 
-        gr.DrawRectangle(framePen, New Rectangle(ScreenMarginX, ProjectorMarginY, ScreenWidthRenderPixel, ScreenHeightRenderPixel))
+        gr.DrawRectangle(framePen, New Rectangle(ScreenMarginX, ScreenMarginY, ScreenWidthRenderPixel, ScreenHeightRenderPixel))
 
         blackBrush.Dispose()
         blueBrush.Dispose()
@@ -1711,13 +1709,12 @@ Public Class Form1
         End If
 
         Dim ScreenMarginX As Integer = MarginSides
-        Dim ScreenMarginY As Integer = MarginTopBottom
         Dim ProjectorMarginY As Integer = MarginTopBottom
-        Dim ProjectorMarginX As Integer = MarginSides
+        Dim ScreenMarginY As Integer = MarginTopBottom
 
         'vertically center screen if projector is higher than screen
         If Projector.Height > Screen.Height Then
-            ProjectorMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
+            ScreenMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
         End If
 
         'scale all by pixels if projector height greater than projector + lens pane
@@ -1733,15 +1730,14 @@ Public Class Form1
 
 
             ScreenMarginX = MarginLeft + (PanelWidth - ScreenWidthRenderPixel) / 2
-            ProjectorMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
-            ProjectorMarginX = ScreenMarginX
-            ScreenMarginY = MarginTopBottom
+            ScreenMarginY = MarginTopBottom + (ProjectorHeightRenderPixel - ScreenHeightRenderPixel) / 2
+            ProjectorMarginY = MarginTopBottom
 
         End If
 
         'check if there's room for the lens dimension 
-        If ProjectorBaseY > LensDistanceRenderPixel + ScreenHeightRenderPixel + ProjectorMarginY Then
-            ProjectorBaseY = LensDistanceRenderPixel + ScreenHeightRenderPixel + ProjectorMarginY
+        If ProjectorBaseY > LensDistanceRenderPixel + ScreenHeightRenderPixel + ScreenMarginY Then
+            ProjectorBaseY = LensDistanceRenderPixel + ScreenHeightRenderPixel + ScreenMarginY
             HasBottomSpace = False
         End If
 
@@ -1760,13 +1756,13 @@ Public Class Form1
             DrawProjector(e.Graphics, Pj_CenterX, ProjectorBaseY)
 
 
-            e.Graphics.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ScreenMarginY, _
+            e.Graphics.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ProjectorMarginY, _
                                                   ProjectorWidthRenderPixel, _
                                                    ProjectorHeightRenderPixel))
 
-            e.Graphics.DrawLine(linePen, Pj_LeftX, ScreenMarginY + ProjectorHeightRenderPixel, _
+            e.Graphics.DrawLine(linePen, Pj_LeftX, ProjectorMarginY + ProjectorHeightRenderPixel, _
                       Pj_CenterX, ProjectorBaseY)
-            e.Graphics.DrawLine(linePen, Pj_LeftX + ProjectorWidthRenderPixel, ScreenMarginY + ProjectorHeightRenderPixel, _
+            e.Graphics.DrawLine(linePen, Pj_LeftX + ProjectorWidthRenderPixel, ProjectorMarginY + ProjectorHeightRenderPixel, _
                      Pj_CenterX, ProjectorBaseY)
 
 
@@ -1781,13 +1777,13 @@ Public Class Form1
                 Pj_RightX = Pj_x1 + (ProjectorWidthRenderPixel / 2)
 
 
-                e.Graphics.DrawLine(linePen, Pj_LeftX, ProjectorHeightRenderPixel + ScreenMarginY, _
+                e.Graphics.DrawLine(linePen, Pj_LeftX, ProjectorHeightRenderPixel + ProjectorMarginY, _
                              Pj_x1, ProjectorBaseY)
-                e.Graphics.DrawLine(linePen, Pj_RightX, ProjectorHeightRenderPixel + ScreenMarginY, _
+                e.Graphics.DrawLine(linePen, Pj_RightX, ProjectorHeightRenderPixel + ProjectorMarginY, _
                              Pj_x1, ProjectorBaseY)
 
 
-                e.Graphics.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ScreenMarginY, _
+                e.Graphics.DrawRectangle(linePen, New Rectangle(Pj_LeftX, ProjectorMarginY, _
                                                       ProjectorWidthRenderPixel, _
                                                        ProjectorHeightRenderPixel))
 
@@ -1816,18 +1812,18 @@ Public Class Form1
 
         Select Case Screen.Units
             Case Units.metres
-                PrintVDimensionLine(e.Graphics, Format(Screen.Height, "0.00") & "m", ScreenMarginX - 16, ProjectorMarginY, ScreenHeightRenderPixel)
-                PrintHDimensionLine(e.Graphics, Format(Screen.Width, "0.00") & "m", ScreenMarginX, ScreenMarginY - 16, ScreenWidthRenderPixel)
+                PrintVDimensionLine(e.Graphics, Format(Screen.Height, "0.00") & "m", ScreenMarginX - 16, ScreenMarginY, ScreenHeightRenderPixel)
+                PrintHDimensionLine(e.Graphics, Format(Screen.Width, "0.00") & "m", ScreenMarginX, ProjectorMarginY - 16, ScreenWidthRenderPixel)
 
             Case Units.feet
-                PrintVDimensionLine(e.Graphics, ImperialToString(Screen.Height), ScreenMarginX - 16, ProjectorMarginY, ScreenHeightRenderPixel)
-                PrintHDimensionLine(e.Graphics, ImperialToString(Screen.Width), ScreenMarginX, ScreenMarginY - 16, ScreenWidthRenderPixel)
+                PrintVDimensionLine(e.Graphics, ImperialToString(Screen.Height), ScreenMarginX - 16, ScreenMarginY, ScreenHeightRenderPixel)
+                PrintHDimensionLine(e.Graphics, ImperialToString(Screen.Width), ScreenMarginX, ProjectorMarginY - 16, ScreenWidthRenderPixel)
         End Select
         Select Case Projector.Units
             Case Units.metres
-                PrintVDimensionLine(e.Graphics, Format(Projector.ThrowDistance, "0.00") & "m", ScreenWidthRenderPixel + ScreenMarginX + 16, ProjectorMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ProjectorMarginY + 10)
+                PrintVDimensionLine(e.Graphics, Format(Projector.ThrowDistance, "0.00") & "m", ScreenWidthRenderPixel + ScreenMarginX + 16, ScreenMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 10)
             Case Units.feet
-                PrintVDimensionLine(e.Graphics, ImperialToString(Projector.ThrowDistance), ScreenWidthRenderPixel + ScreenMarginX + 16, ProjectorMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ProjectorMarginY + 10)
+                PrintVDimensionLine(e.Graphics, ImperialToString(Projector.ThrowDistance), ScreenWidthRenderPixel + ScreenMarginX + 16, ScreenMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 10)
         End Select
 
         ' DRAW DIMENSION LINE LENS ONLY IF FITS....
@@ -1837,9 +1833,9 @@ Public Class Form1
             ' Two short parallel slanted strokes cross the throw dimension line a quarter of the
             ' way down. They appear only when the throw is not drawn to scale.
             Dim _DimStartX As Integer = ScreenWidthRenderPixel + ScreenMarginX + 8
-            Dim _centerY As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ProjectorMarginY + 8) / 4 + ProjectorMarginY + ScreenHeightRenderPixel
+            Dim _centerY As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 8) / 4 + ScreenMarginY + ScreenHeightRenderPixel
             Dim _distance As Integer = ScreenWidthRenderPixel + ScreenMarginX + 24
-            Dim _centerY2 As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ProjectorMarginY + 8) / 4 + 16 + ProjectorMarginY + ScreenHeightRenderPixel
+            Dim _centerY2 As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 8) / 4 + 16 + ScreenMarginY + ScreenHeightRenderPixel
 
 
             e.Graphics.DrawLine(DimensionPen, _DimStartX, _centerY, _distance, _centerY2)
@@ -1854,7 +1850,7 @@ Public Class Form1
 
         'Draw screen
 
-        e.Graphics.DrawRectangle(FramePen, New Rectangle(ScreenMarginX, ProjectorMarginY, _
+        e.Graphics.DrawRectangle(FramePen, New Rectangle(ScreenMarginX, ScreenMarginY, _
                                                    ScreenWidthRenderPixel, _
                                                    ScreenHeightRenderPixel))
 
