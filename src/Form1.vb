@@ -443,13 +443,13 @@ Public Class Form1
         SetLuminance()
 
         'Set color representative of over or under shooting
-        Dim overshoot_grass As Double = 0.25
+        Dim overshoot_green As Double = 0.25
         Dim overshoot_red As Double = 0.5
 
         ' Red above 50 % overshoot, green below 25 %, yellow in between.
         If OverShoot > overshoot_red Then
             tb_EffLumens.BackColor = Color.FromArgb(255, 255, 0, 0)
-        ElseIf OverShoot < overshoot_grass Then
+        ElseIf OverShoot < overshoot_green Then
             tb_EffLumens.BackColor = Color.FromArgb(255, 0, 255, 0)
         Else
             tb_EffLumens.BackColor = Color.FromArgb(255, 255, 0)
@@ -643,13 +643,13 @@ Public Class Form1
         'In Real units, not pixels .. unless projector and screen have same pixel dimensions
 
         Dim Resolution As ResolutionType
-        Dim HorResFilmGate As Integer
+        Dim OldHorizontalResolution As Integer
 
 
         If state_Calculate = False Then
             ' Capture the old resolution before it is overwritten; the rescale below needs both
             ' old and new.
-            HorResFilmGate = Projector.HorizontalResolution
+            OldHorizontalResolution = Projector.HorizontalResolution
 
             Resolution = cb_NativeResolution.SelectedItem
             Projector.HorizontalResolution = Resolution.Horizontal
@@ -661,10 +661,10 @@ Public Class Form1
                 ' Pixel-typed limits are stored as fractions of the old horizontal resolution.
                 ' Rescaling keeps the pixel count: 0.1 of 1920 is 192 px, which becomes 0.15 of
                 ' 1280.
-                Screen.MaxOverlap = Screen.MaxOverlap * HorResFilmGate / Projector.HorizontalResolution
+                Screen.MaxOverlap = Screen.MaxOverlap * OldHorizontalResolution / Projector.HorizontalResolution
             End If
             If Screen.MinOverlapType = OverlapType.pixels Then
-                Screen.MinOverlap = Screen.MinOverlap * HorResFilmGate / Projector.HorizontalResolution
+                Screen.MinOverlap = Screen.MinOverlap * OldHorizontalResolution / Projector.HorizontalResolution
             End If
 
             Calculate()
@@ -1701,7 +1701,7 @@ Public Class Form1
         ProjectorSeparationRenderPixel = RenderScale * Projector.Separation
         LensDistanceRenderPixel = RenderScale * Projector.ThrowDistance
 
-        Dim HasBottomSpace As Boolean = True
+        Dim ThrowNotToScale As Boolean = True
 
         'center screen under a single projector
         If Projector.Count = 1 Then
@@ -1738,7 +1738,7 @@ Public Class Form1
         'check if there's room for the lens dimension 
         If ProjectorBaseY > LensDistanceRenderPixel + ScreenHeightRenderPixel + ScreenMarginY Then
             ProjectorBaseY = LensDistanceRenderPixel + ScreenHeightRenderPixel + ScreenMarginY
-            HasBottomSpace = False
+            ThrowNotToScale = False
         End If
 
         ' Draw projector positions ...
@@ -1826,21 +1826,19 @@ Public Class Form1
                 PrintVDimensionLine(e.Graphics, ImperialToString(Projector.ThrowDistance), ScreenWidthRenderPixel + ScreenMarginX + 16, ScreenMarginY + ScreenHeightRenderPixel, ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 10)
         End Select
 
-        ' DRAW DIMENSION LINE LENS ONLY IF FITS....
-
-        If HasBottomSpace = True Then
+        If ThrowNotToScale = True Then
 
             ' Two short parallel slanted strokes cross the throw dimension line a quarter of the
             ' way down. They appear only when the throw is not drawn to scale.
-            Dim _DimStartX As Integer = ScreenWidthRenderPixel + ScreenMarginX + 8
-            Dim _centerY As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 8) / 4 + ScreenMarginY + ScreenHeightRenderPixel
-            Dim _distance As Integer = ScreenWidthRenderPixel + ScreenMarginX + 24
-            Dim _centerY2 As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 8) / 4 + 16 + ScreenMarginY + ScreenHeightRenderPixel
+            Dim MarkStartX As Integer = ScreenWidthRenderPixel + ScreenMarginX + 8
+            Dim MarkStartY As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 8) / 4 + ScreenMarginY + ScreenHeightRenderPixel
+            Dim MarkEndX As Integer = ScreenWidthRenderPixel + ScreenMarginX + 24
+            Dim MarkEndY As Integer = (ProjectorBaseY - ScreenHeightRenderPixel - ScreenMarginY + 8) / 4 + 16 + ScreenMarginY + ScreenHeightRenderPixel
 
 
-            e.Graphics.DrawLine(DimensionPen, _DimStartX, _centerY, _distance, _centerY2)
+            e.Graphics.DrawLine(DimensionPen, MarkStartX, MarkStartY, MarkEndX, MarkEndY)
             'parallel line
-            e.Graphics.DrawLine(DimensionPen, _DimStartX, _centerY + 8, _distance, _centerY2 + 8)
+            e.Graphics.DrawLine(DimensionPen, MarkStartX, MarkStartY + 8, MarkEndX, MarkEndY + 8)
 
         End If
 
