@@ -131,7 +131,7 @@ Public Class Form1
         Screen.MinOverlapType = OverlapType.percentage
         Screen.MaxOverlapType = OverlapType.percentage
 
-        RES = CType(cb_NativeResolution.SelectedItem, ResolutionType)
+        RES = cb_NativeResolution.SelectedItem
         Projector.HorizontalResolution = RES.Horizontal
         Projector.VerticalResolution = RES.Vertical
         ' AspectRatio must be set before Calculate, which sizes the image from it.
@@ -421,7 +421,7 @@ Public Class Form1
 
         'enable overshoot
         gb_Overshoot.Enabled = True
-        Dim PixelSpaceVertical As New Integer
+        Dim PixelSpaceVertical As Integer
         ' Canvas height implied by the screen shape: 3640 / 3.333 = 1092.
         PixelSpaceVertical = PixelSpace.HorizontalResolution / Screen.AspectRatio
         tb_Effective_PixelSpace.Text = PixelSpace.HorizontalResolution.ToString & " x " & PixelSpaceVertical.ToString
@@ -924,7 +924,7 @@ Public Class Form1
         If (Char.IsControl(e.KeyChar)) Then
 
             ' return
-            If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
+            If e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
 
 
         Else
@@ -963,7 +963,7 @@ Public Class Form1
         If (Char.IsControl(e.KeyChar)) Then
 
             ' return
-            If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
+            If e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
 
 
         Else
@@ -999,7 +999,7 @@ Public Class Form1
         If (Char.IsControl(e.KeyChar)) Then
 
             ' return
-            If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
+            If e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
 
 
         Else
@@ -1039,7 +1039,7 @@ Public Class Form1
         If (Char.IsControl(e.KeyChar)) Then
 
             ' return
-            If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
+            If e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
 
 
         Else
@@ -1065,7 +1065,7 @@ Public Class Form1
         If (Char.IsControl(e.KeyChar)) Then
 
             ' return
-            If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
+            If e.KeyChar = vbCr Then tbar_ProjectorCount.Focus()
 
 
         Else
@@ -1089,8 +1089,6 @@ Public Class Form1
     ''' </summary>
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         Dim gr As Graphics = Panel1.CreateGraphics()
-        Dim blackBrush As New SolidBrush(Color.FromArgb(255, 255, 255))
-        Dim blueBrush As New SolidBrush(Color.FromArgb(128, 128, 128, 255))
         Dim linePen As New Pen(Color.Gray)
         Dim framePen As New Pen(Color.Black, 2)
 
@@ -1225,8 +1223,6 @@ Public Class Form1
 
         gr.DrawRectangle(framePen, New Rectangle(ScreenMarginX, ScreenMarginY, ScreenWidthRenderPixel, ScreenHeightRenderPixel))
 
-        blackBrush.Dispose()
-        blueBrush.Dispose()
         linePen.Dispose()
         framePen.Dispose()
         gr.Dispose()
@@ -1260,8 +1256,8 @@ Public Class Form1
         Dim format As New StringFormat()
 
         gr.DrawLine(Pen, x1, y1, x1, y1 + len)
-        gr.DrawLine(pen2, x1 - padding - 0, y1, x1 + padding + 2, y1)
-        gr.DrawLine(pen2, x1 - padding - 0, y1 + len, x1 + padding + 2, y1 + len)
+        gr.DrawLine(pen2, x1 - padding, y1, x1 + padding + 2, y1)
+        gr.DrawLine(pen2, x1 - padding, y1 + len, x1 + padding + 2, y1 + len)
 
         format.FormatFlags = StringFormatFlags.DirectionVertical
 
@@ -1307,8 +1303,8 @@ Public Class Form1
         Dim format As New StringFormat()
 
         gr.DrawLine(Pen, x1, y1, x1 + len, y1)
-        gr.DrawLine(pen2, x1, y1 - padding - 0, x1, y1 + padding + 2)
-        gr.DrawLine(pen2, x1 + len, y1 - padding - 0, x1 + len, y1 + padding + 2)
+        gr.DrawLine(pen2, x1, y1 - padding, x1, y1 + padding + 2)
+        gr.DrawLine(pen2, x1 + len, y1 - padding, x1 + len, y1 + padding + 2)
 
         If fontSizeF.Height > len - 10 Or fontSizeF.Width > len - 10 Then
             gr.DrawString(str, Me.Font, Brushes.Black, x1 + len / 2 - fontSizeF.Width / 2, y1 - _
@@ -1362,8 +1358,8 @@ Public Class Form1
         Dim format As New StringFormat()
 
         gr.DrawLine(Pen, x1, y1, x1, y1 + len)
-        gr.DrawLine(pen2, x1 - padding - 0, y1, x1 + padding + 2, y1)
-        gr.DrawLine(pen2, x1 - padding - 0, y1 + len, x1 + padding + 2, y1 + len)
+        gr.DrawLine(pen2, x1 - padding, y1, x1 + padding + 2, y1)
+        gr.DrawLine(pen2, x1 - padding, y1 + len, x1 + padding + 2, y1 + len)
 
         format.FormatFlags = StringFormatFlags.DirectionVertical
 
@@ -1409,8 +1405,8 @@ Public Class Form1
         Dim format As New StringFormat()
 
         gr.DrawLine(Pen, x1, y1, x1 + len, y1)
-        gr.DrawLine(pen2, x1, y1 - padding - 0, x1, y1 + padding + 2)
-        gr.DrawLine(pen2, x1 + len, y1 - padding - 0, x1 + len, y1 + padding + 2)
+        gr.DrawLine(pen2, x1, y1 - padding, x1, y1 + padding + 2)
+        gr.DrawLine(pen2, x1 + len, y1 - padding, x1 + len, y1 + padding + 2)
 
         If fontSizeF.Height > len - 10 Or fontSizeF.Width > len - 10 Then
             gr.DrawString(str, Me.Font, Brushes.Black, x1 + len / 2 - fontSizeF.Width / 2, y1 - _
@@ -1464,7 +1460,6 @@ Public Class Form1
         Dim FooterX As Single
 
         Dim r As RectangleF
-        Dim strbkBrush, sbBrush As SolidBrush
         Dim _
             BlackFont, _
             TitleFont, _
@@ -1598,7 +1593,7 @@ Public Class Form1
         YPos = YPos + (BlackFont.Height * 2)
 
 
-        e.Graphics.DrawString("Projector resolution: " & CType(Projector.HorizontalResolution, String) & " x " & CType(Projector.VerticalResolution, String), BlackFont, Brushes.Black, MarginLeft, YPos)
+        e.Graphics.DrawString("Projector resolution: " & Projector.HorizontalResolution & " x " & Projector.VerticalResolution, BlackFont, Brushes.Black, MarginLeft, YPos)
 
         e.Graphics.DrawString("Pixelspace: " & PixelSpace.ToString, BlackFont, Brushes.Black, XPos, YPos)
 
@@ -1612,7 +1607,7 @@ Public Class Form1
         YPos = YPos + BlackFont.Height
 
 
-        e.Graphics.DrawString("Lumens: " & CType(Projector.Lumens, String), BlackFont, Brushes.Black, MarginLeft, YPos)
+        e.Graphics.DrawString("Lumens: " & Projector.Lumens, BlackFont, Brushes.Black, MarginLeft, YPos)
 
 
         RightColumnText = "Luminance: " & luminance.tb_Luminance.Text & " cd/m2 (" & luminance.tb_Luminance_fl.Text & " fl)"
@@ -1652,10 +1647,8 @@ Public Class Form1
         e.Graphics.DrawString(projection_Unlicensed, SmallFont, Brushes.Black, FooterX, MarginHeight + MarginTop - SmallFont.Height)
 
 
-        'Set pens and brushes
+        'Set pens
 
-        strbkBrush = New SolidBrush(Color.FromArgb(255, 255, 255))
-        sbBrush = New SolidBrush(Color.FromArgb(128, 128, 128, 255))
         linePen = New Pen(Color.Gray)
         FramePen = New Pen(Color.Black, 2)
         DimensionPen = New Pen(Color.Black, 1)
@@ -1855,8 +1848,6 @@ Public Class Form1
         BlackFont.Dispose()
         TitleFont.Dispose()
         SmallFont.Dispose()
-        strbkBrush.Dispose()
-        sbBrush.Dispose()
         linePen.Dispose()
         FramePen.Dispose()
         DimensionPen.Dispose()

@@ -151,7 +151,7 @@ Public Class Overlaps
         Dim s As String
         s = sender.Text
         If Char.IsControl(e.KeyChar) Then
-            If e.KeyChar = ChrW(13) Or e.KeyChar = ChrW(13) Then
+            If e.KeyChar = vbCr Then
                 btn_ok.Focus()
             End If
         Else
@@ -166,7 +166,7 @@ Public Class Overlaps
         Dim s As String
         s = sender.Text
         If Char.IsControl(e.KeyChar) Then
-            If e.KeyChar = ChrW(13) Or e.KeyChar = ChrW(13) Then
+            If e.KeyChar = vbCr Then
                 btn_ok.Focus()
             End If
         Else

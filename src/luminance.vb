@@ -13,7 +13,7 @@ Public Class luminance
         e.Handled = True
         Dim test As String = sender.Text
         If Char.IsControl(e.KeyChar) Then
-            If e.KeyChar = Chr(13) Or e.KeyChar = Chr(13) Then
+            If e.KeyChar = vbCr Then
                 Form1.Focus()
                 Form1.tbar_ProjectorCount.Focus()
             End If
