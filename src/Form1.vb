@@ -3,8 +3,8 @@ Public Class Form1
     ''' <summary>
     ''' Re-entrancy guard checked by the slider, resolution and size handlers. It starts True so
     ''' that setting cb_NativeResolution.SelectedIndex in Form1_Load raises SelectedIndexChanged
-    ''' without running Calculate before the defaults exist. Calculate and Calculate2 raise it while
-    ''' they assign tbar_ProjectorCount.Value, so ValueChanged does not recalculate recursively.
+    ''' without running Calculate before the defaults exist. Calculate and CalculateForCount raise it
+    ''' while they assign tbar_ProjectorCount.Value, so ValueChanged does not recalculate recursively.
     ''' </summary>
     Public state_Calculate As Boolean = True
 
@@ -340,8 +340,8 @@ Public Class Form1
         tb_Effective_PixelSpace.Text = ""
 
 
-        ' Separation uses the fit-to-height count. If the max-overlap step below runs, Calculate2
-        ' replaces it.
+        ' Separation uses the fit-to-height count. If the max-overlap step below runs,
+        ' CalculateForCount replaces it.
         SetSeparation(Projector.ExactCount)
 
         ' set text and values for lens or throw
@@ -353,8 +353,8 @@ Public Class Form1
         'manually set projector_count so that we are not exceeding maximum overlap
         If Screen.Overlap > Screen.MaxOverlap Then
             ' Overlap above MaxOverlap means one projector too many. Step down one and let
-            ' Calculate2 enlarge the images until only MinOverlap remains. With the defaults (10 x
-            ' 3 m screen, 1920 x 1200): 3 projectors overlap 0.458 > 0.35, so 2 are used.
+            ' CalculateForCount enlarge the images until only MinOverlap remains. With the defaults
+            ' (10 x 3 m screen, 1920 x 1200): 3 projectors overlap 0.458 > 0.35, so 2 are used.
             Projector.ExactCount -= 1
             Projector.Count = Projector.ExactCount
             tb_ProjectorCount.Text = Projector.Count
@@ -362,7 +362,7 @@ Public Class Form1
             tbar_ProjectorCount.Value = Projector.ExactCount - 1
             lbl_ProjectorExactCount.Text = Projector.ExactCount
 
-            Calculate2(tbar_ProjectorCount.Value + 1)
+            CalculateForCount(tbar_ProjectorCount.Value + 1)
 
         End If
 
@@ -377,7 +377,7 @@ Public Class Form1
     ''' Layout for a chosen projector count: overlap fixed at MinOverlap, image size derived from
     ''' the resulting pixel canvas, and the vertical spill reported as overshoot.
     ''' </summary>
-    Public Sub Calculate2(ByVal _ProjectorCount As Integer)
+    Public Sub CalculateForCount(ByVal _ProjectorCount As Integer)
         ' Screen aspect ratio
         ' PixelSpace
         '% and pixel overlap
@@ -675,15 +675,15 @@ Public Class Form1
     Private Sub tbar_ProjectorCount_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbar_ProjectorCount.ValueChanged
 
         ' Slider value + 1 is the chosen count. The computed count gets the full fit-to-height
-        ' pass, which may itself fall back to Calculate2; any other count goes straight to
-        ' Calculate2.
+        ' pass, which may itself fall back to CalculateForCount; any other count goes straight to
+        ' CalculateForCount.
         If state_Calculate = False Then
             'set projector label to slider value
             tb_ProjectorCount.Text = tbar_ProjectorCount.Value + 1
             If tbar_ProjectorCount.Value + 1 = Projector.ExactCount Then
                 Calculate()
             Else
-                Calculate2(tbar_ProjectorCount.Value + 1)
+                CalculateForCount(tbar_ProjectorCount.Value + 1)
             End If
 
 
@@ -744,7 +744,7 @@ Public Class Form1
         If Projector.Count = Projector.ExactCount Then
             Calculate()
         Else
-            Calculate2(Projector.Count)
+            CalculateForCount(Projector.Count)
         End If
     End Sub
     Private Sub tb_LensRatio_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_LensRatio.GotFocus

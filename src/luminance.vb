@@ -44,7 +44,7 @@ Public Class luminance
         If Form1.Projector.Count = Form1.Projector.ExactCount Then
             Form1.Calculate()
         Else
-            Form1.Calculate2(Form1.Projector.Count)
+            Form1.CalculateForCount(Form1.Projector.Count)
         End If
     End Sub
 
