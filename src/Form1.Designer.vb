@@ -24,7 +24,7 @@ Partial Class Form1
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
-        Me.rb_Screen_mm = New System.Windows.Forms.RadioButton()
+        Me.rb_Screen_metres = New System.Windows.Forms.RadioButton()
         Me.rb_Screen_feet = New System.Windows.Forms.RadioButton()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Label10 = New System.Windows.Forms.Label()
@@ -47,7 +47,7 @@ Partial Class Form1
         Me.cb_NativeResolution = New System.Windows.Forms.ComboBox()
         Me.rb_Projector_feet = New System.Windows.Forms.RadioButton()
         Me.lbl_ProjectorSeparation = New System.Windows.Forms.Label()
-        Me.rb_Projector_mm = New System.Windows.Forms.RadioButton()
+        Me.rb_Projector_metres = New System.Windows.Forms.RadioButton()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.tb_Throw = New System.Windows.Forms.TextBox()
         Me.tb_LensRatio = New System.Windows.Forms.TextBox()
@@ -96,17 +96,17 @@ Partial Class Form1
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'rb_Screen_mm
+        'rb_Screen_metres
         '
-        Me.rb_Screen_mm.AutoSize = True
-        Me.rb_Screen_mm.Checked = True
-        Me.rb_Screen_mm.Location = New System.Drawing.Point(9, 128)
-        Me.rb_Screen_mm.Name = "rb_Screen_mm"
-        Me.rb_Screen_mm.Size = New System.Drawing.Size(56, 17)
-        Me.rb_Screen_mm.TabIndex = 25
-        Me.rb_Screen_mm.TabStop = True
-        Me.rb_Screen_mm.Text = "metres"
-        Me.rb_Screen_mm.UseVisualStyleBackColor = True
+        Me.rb_Screen_metres.AutoSize = True
+        Me.rb_Screen_metres.Checked = True
+        Me.rb_Screen_metres.Location = New System.Drawing.Point(9, 128)
+        Me.rb_Screen_metres.Name = "rb_Screen_metres"
+        Me.rb_Screen_metres.Size = New System.Drawing.Size(56, 17)
+        Me.rb_Screen_metres.TabIndex = 25
+        Me.rb_Screen_metres.TabStop = True
+        Me.rb_Screen_metres.Text = "metres"
+        Me.rb_Screen_metres.UseVisualStyleBackColor = True
         '
         'rb_Screen_feet
         '
@@ -127,7 +127,7 @@ Partial Class Form1
         Me.GroupBox2.Controls.Add(Me.Label4)
         Me.GroupBox2.Controls.Add(Me.rb_Screen_feet)
         Me.GroupBox2.Controls.Add(Me.Label3)
-        Me.GroupBox2.Controls.Add(Me.rb_Screen_mm)
+        Me.GroupBox2.Controls.Add(Me.rb_Screen_metres)
         Me.GroupBox2.Controls.Add(Me.Label2)
         Me.GroupBox2.Location = New System.Drawing.Point(12, 27)
         Me.GroupBox2.Name = "GroupBox2"
@@ -210,7 +210,7 @@ Partial Class Form1
         Me.GroupBox1.Controls.Add(Me.cb_NativeResolution)
         Me.GroupBox1.Controls.Add(Me.rb_Projector_feet)
         Me.GroupBox1.Controls.Add(Me.lbl_ProjectorSeparation)
-        Me.GroupBox1.Controls.Add(Me.rb_Projector_mm)
+        Me.GroupBox1.Controls.Add(Me.rb_Projector_metres)
         Me.GroupBox1.Controls.Add(Me.Label5)
         Me.GroupBox1.Controls.Add(Me.tb_Throw)
         Me.GroupBox1.Controls.Add(Me.tb_LensRatio)
@@ -339,17 +339,17 @@ Partial Class Form1
         Me.lbl_ProjectorSeparation.TabIndex = 11
         Me.lbl_ProjectorSeparation.Text = "Projector spacing"
         '
-        'rb_Projector_mm
+        'rb_Projector_metres
         '
-        Me.rb_Projector_mm.AutoSize = True
-        Me.rb_Projector_mm.Checked = True
-        Me.rb_Projector_mm.Location = New System.Drawing.Point(9, 129)
-        Me.rb_Projector_mm.Name = "rb_Projector_mm"
-        Me.rb_Projector_mm.Size = New System.Drawing.Size(56, 17)
-        Me.rb_Projector_mm.TabIndex = 25
-        Me.rb_Projector_mm.TabStop = True
-        Me.rb_Projector_mm.Text = "metres"
-        Me.rb_Projector_mm.UseVisualStyleBackColor = True
+        Me.rb_Projector_metres.AutoSize = True
+        Me.rb_Projector_metres.Checked = True
+        Me.rb_Projector_metres.Location = New System.Drawing.Point(9, 129)
+        Me.rb_Projector_metres.Name = "rb_Projector_metres"
+        Me.rb_Projector_metres.Size = New System.Drawing.Size(56, 17)
+        Me.rb_Projector_metres.TabIndex = 25
+        Me.rb_Projector_metres.TabStop = True
+        Me.rb_Projector_metres.Text = "metres"
+        Me.rb_Projector_metres.UseVisualStyleBackColor = True
         '
         'Label5
         '
@@ -675,7 +675,7 @@ Partial Class Form1
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents rb_Screen_mm As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_Screen_metres As System.Windows.Forms.RadioButton
     Friend WithEvents rb_Screen_feet As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
@@ -696,7 +696,7 @@ Partial Class Form1
     Friend WithEvents tb_ProjectorSeparation As System.Windows.Forms.TextBox
     Friend WithEvents lbl_ProjectorSeparation As System.Windows.Forms.Label
     Friend WithEvents rb_Projector_feet As System.Windows.Forms.RadioButton
-    Friend WithEvents rb_Projector_mm As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_Projector_metres As System.Windows.Forms.RadioButton
     Friend WithEvents gb_Blend As System.Windows.Forms.GroupBox
     Friend WithEvents gb_Overlap As System.Windows.Forms.GroupBox
     Friend WithEvents Label13 As System.Windows.Forms.Label

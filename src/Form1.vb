@@ -578,7 +578,7 @@ Public Class Form1
     ''' Wired to Click, so it runs only on user clicks. Switching units only rewrites the boxes from
     ''' the stored metres; nothing is recalculated.
     ''' </summary>
-    Private Sub rb_Screen_mm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Screen_mm.Click
+    Private Sub rb_Screen_metres_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Screen_metres.Click
 
         If Screen.Units = Units.feet Then
             state_Calculate = True
@@ -594,7 +594,7 @@ Public Class Form1
         End If
 
     End Sub
-    Private Sub rb_Screen_feet_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Screen_feet.Click
+    Private Sub rb_Screen_feet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Screen_feet.Click
 
         If Screen.Units = Units.metres Then
             state_Calculate = True
@@ -607,7 +607,7 @@ Public Class Form1
         End If
 
     End Sub
-    Private Sub rb_Projector_mm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Projector_mm.Click
+    Private Sub rb_Projector_metres_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Projector_metres.Click
         If Projector.Units = Units.feet Then
             state_Calculate = True
             Projector.Units = Units.metres
@@ -620,7 +620,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub rb_Projector_feet_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Projector_feet.Click
+    Private Sub rb_Projector_feet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rb_Projector_feet.Click
         If Projector.Units = Units.metres Then
             state_Calculate = True
             Projector.Units = Units.feet
