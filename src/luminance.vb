@@ -41,11 +41,7 @@ Public Class luminance
         End If
 
 
-        If Form1.Projector.Count = Form1.Projector.ExactCount Then
-            Form1.Calculate()
-        Else
-            Form1.CalculateForCount(Form1.Projector.Count)
-        End If
+        Form1.Recalculate()
     End Sub
 
     Private Sub tb_ScreenGain_MouseUp(sender As Object, e As MouseEventArgs) Handles tb_ScreenGain.MouseUp
